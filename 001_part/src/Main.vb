@@ -75,6 +75,7 @@ Module Main
         locationOfValue = 0
         ' With 15 items, (14 - 0) \ 2 = 7, which holds 8.
         middle = (high - low) \ 2
+        locationOfValue = middle
         ' Ends only when arey(middle) equals value, so value must be in arey; Main passes only 1
         ' to 15.
         While Not value = arey(middle)

@@ -15,6 +15,17 @@ Public Class PartsTests
     End Function
 
     <Fact>
+    Public Sub SearchesFindNumbersAndRefuseOthers()
+        Dim output = Run(AddressOf Global.Main.Main, "5", "8", "20", "0")
+        Assert.Contains("    Index: 4 Item found" & vbLf & "    Using Linear Search: Item was found on index number 4" & vbLf & vbLf &
+                        "Initiating Binary Search sequence..." & vbLf & "    Using Binary Search: Value is found on index number 4" & vbLf, output)
+        Assert.Contains("    Index: 7 Item found" & vbLf & "    Using Linear Search: Item was found on index number 7" & vbLf & vbLf &
+                        "Initiating Binary Search sequence..." & vbLf & "    Using Binary Search: Value is found on index number 7" & vbLf, output)
+        Assert.Contains("Stupiiiiiiiiiid..", output)
+        Assert.EndsWith("Thank you for trying Visual Basic pogi style!" & vbLf & "Please come again! =)" & vbLf, output)
+    End Sub
+
+    <Fact>
     Public Sub CalculatorWorksOutExpressionsAndAnswersMistakes()
         Dim output = Run(AddressOf Testing.Main.Main, "1+2*3", "(1+2)*3", "-2+5", "1.5*2", "abc", "", "exit")
         Assert.Contains("1 + 2 * 3" & vbLf & "Converted to Postfix: " & vbLf & "1 2 3 * + " & vbLf & "7" & vbLf, output)
