@@ -1,7 +1,21 @@
 Module Module1
 
     Sub Main()
-
+        Dim stack As New ArrayStack
+        Dim count As Integer = 0
+        Dim input As String
+        Do
+            Console.Write("Enter a line to push or an empty line to stop: ")
+            input = Console.ReadLine()
+            If input = "" Then Exit Do
+            stack.Push(input)
+            count += 1
+        Loop
+        Console.WriteLine("Top: " & stack.Peek())
+        ' Pop leaves a copy in the last slot, so it pops what was pushed, at most Length entries.
+        For count = Math.Min(count, stack.Length) To 1 Step -1
+            Console.WriteLine(stack.Pop())
+        Next
     End Sub
     Public Class ArrayStack
         Dim I, Temp As Integer

@@ -26,6 +26,12 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub ArrayStackPopsNewestFirst()
+        Assert.EndsWith("Top: gamma" & vbLf & "gamma" & vbLf & "beta" & vbLf & "alpha" & vbLf,
+                        Run(AddressOf ArrayStack_ZENTAREN.vb.Module1.Main, "alpha", "beta", "gamma", ""))
+    End Sub
+
+    <Fact>
     Public Sub CalculatorWorksOutExpressionsAndAnswersMistakes()
         Dim output = Run(AddressOf Testing.Main.Main, "1+2*3", "(1+2)*3", "-2+5", "1.5*2", "abc", "", "exit")
         Assert.Contains("1 + 2 * 3" & vbLf & "Converted to Postfix: " & vbLf & "1 2 3 * + " & vbLf & "7" & vbLf, output)
