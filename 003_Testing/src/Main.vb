@@ -34,7 +34,7 @@ Module Main
                         Console.WriteLine("Please enter an expression i understand and don't abuse the OPERANDS!!!")
                     End Try
                     ' All three objects keep state between expressions; these run after the inner
-                    ' catch too.
+                    ' catch too, and the outer Catch starts a new parser instead.
                     POP.Reset()
                     convert.Reset()
                     Parser.Reset()
@@ -47,6 +47,7 @@ Module Main
                 End If
             Catch ex As Exception
                 Console.WriteLine("Wala namang ininput")
+                Parser = New LineParser
             End Try
         End While
 

@@ -46,6 +46,13 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub CalculatorStartsAfreshAfterAnUnreadableLine()
+        Dim output = Run(AddressOf Testing.Main.Main, "2*-", "1+1", "-", "3*3", "exit")
+        Assert.Contains("1 + 1" & vbLf & "Converted to Postfix: " & vbLf & "1 1 + " & vbLf & "2" & vbLf, output)
+        Assert.Contains("3 * 3" & vbLf & "Converted to Postfix: " & vbLf & "3 3 * " & vbLf & "9" & vbLf, output)
+    End Sub
+
+    <Fact>
     Public Sub LinkedListDemoPrintsItsStudentsInOrder()
         Assert.StartsWith("Tom" & vbLf & "Ben" & vbLf & "Ana" & vbLf & "Max" & vbLf & "-----" & vbLf & "Mia" & vbLf & "Eva" & vbLf & "Zoe" & vbLf,
                           Run(AddressOf LLDemo2.Module1.Main))
