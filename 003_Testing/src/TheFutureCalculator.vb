@@ -78,7 +78,16 @@ Public Class TheFutureCalculator
     End Sub
 
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
-
+        ' Worked out as Main does, on new objects, so nothing is left over for the next expression.
+        Dim Parser As New LineParser
+        Try
+            Parser.StripWhiteSpace(MAKE)
+            Parser.InsertWhiteSpace()
+            TextBox1.Text = New PostFixEvaluator().Evaluate(New InfixToPostfix().Convert(Parser.Splitter))
+        Catch Ex As Exception
+            TextBox1.Text = "You are typing an expression language i do not know of.."
+        End Try
+        MAKE = ""
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged

@@ -53,6 +53,24 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub CalculatorWindowWorksOutTheKeysClicked()
+        Using window As New Testing.TheFutureCalculator()
+            window.Show()
+            For Each key In {window.Button1, window.Button11, window.Button2, window.Button17}
+                key.PerformClick()
+            Next
+            Assert.Equal("3", window.TextBox1.Text)
+            For Each key In {window.Button15, window.Button6, window.Button11, window.Button5, window.Button16, window.Button13, window.Button4, window.Button17}
+                key.PerformClick()
+            Next
+            Assert.Equal("54", window.TextBox1.Text)
+            window.Button11.PerformClick()
+            window.Button17.PerformClick()
+            Assert.Equal("You are typing an expression language i do not know of..", window.TextBox1.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LinkedListDemoPrintsItsStudentsInOrder()
         Assert.StartsWith("Tom" & vbLf & "Ben" & vbLf & "Ana" & vbLf & "Max" & vbLf & "-----" & vbLf & "Mia" & vbLf & "Eva" & vbLf & "Zoe" & vbLf,
                           Run(AddressOf LLDemo2.Module1.Main))
