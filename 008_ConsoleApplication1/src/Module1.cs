@@ -16,7 +16,7 @@ namespace ConsoleApplication1 {
             b[5] = 13;
             b[6] = 1;
             a = b;
-            QuickSort(a);
+            PrintArray(QuickSort(a));
         }
 
         public static int[] QuickSort(int[] DataArray) {
@@ -37,6 +37,23 @@ namespace ConsoleApplication1 {
                 }
             }
 
+            if (DataArray.Length <= 1) {
+                return DataArray;
+            }
+            // The pivot itself goes between the two sorted lists, so each list is shorter than DataArray.
+            sortNumberList.Remove(pivotPoint);
+            int[] smallNumbers = new int[sortNumberList.Count];
+            int[] bigNumbers = new int[bigNumberList.Count];
+            for (i = 0; i <= smallNumbers.Length - 1; i++) {
+                smallNumbers[i] = DataArray[(int)sortNumberList[i]];
+            }
+            for (i = 0; i <= bigNumbers.Length - 1; i++) {
+                bigNumbers[i] = DataArray[(int)bigNumberList[i]];
+            }
+            revisionArray = new int[DataArray.Length];
+            QuickSort(smallNumbers).CopyTo(revisionArray, 0);
+            revisionArray[smallNumbers.Length] = DataArray[pivotPoint];
+            QuickSort(bigNumbers).CopyTo(revisionArray, smallNumbers.Length + 1);
             return revisionArray;
         }
 

@@ -37,6 +37,19 @@ public class PartsTests
     }
 
     [Fact]
+    public void ConsoleApplication1PrintsItsNumbersQuickSorted()
+    {
+        Assert.Equal("1\n3\n7\n8\n9\n13\n15\n", Run(ConsoleApplication1.Module1.Main, ""));
+    }
+
+    [Fact]
+    public void QuickSortKeepsRepeatedValuesAndEmptyArrays()
+    {
+        Assert.Equal(new[] { 1, 2, 2, 4, 4, 4, 9 }, ConsoleApplication1.Module1.QuickSort(new[] { 4, 2, 9, 4, 1, 4, 2 }));
+        Assert.Empty(ConsoleApplication1.Module1.QuickSort(new int[0]));
+    }
+
+    [Fact]
     public void ConsoleApplication1SelectionSortSortsInPlace()
     {
         int[] numbers = { 5, 2, 9, 2, 1 };
