@@ -23,7 +23,7 @@ Public Class ArrayUtils
 
     ''' <summary>
     ''' MyArray must be sorted ascending and non-empty, since MyArray(mid_index) is read before any
-    ''' check. With 15 elements the first probe is index 7.
+    ''' check. With 15 elements the first probe is index 7. A value not in MyArray returns -1.
     ''' </summary>
     Public Function SearchBinary(ByVal MyArray() As Integer, ByVal value As Integer)
         Console.WriteLine()
@@ -46,6 +46,7 @@ Public Class ArrayUtils
                 End If
                 missingnumberIndex = mid_index
             Loop
+            If Not value = MyArray(mid_index) Then missingnumberIndex = -1
         Else
             missingnumberIndex = mid_index
         End If
@@ -53,10 +54,10 @@ Public Class ArrayUtils
     End Function
 
     ''' <summary>
-    ''' Returns the index of the first match; if nothing matches, 0 is returned.
+    ''' Returns the index of the first match; if nothing matches, -1 is returned.
     ''' </summary>
     Public Function SearchLinear(ByVal MyArray() As Integer, ByVal value As Integer)
-        Dim missingnumberIndex As Integer = 0
+        Dim missingnumberIndex As Integer = -1
         Dim index As Integer = 0
         Console.WriteLine("Initiating Linear Search sequence...")
         For index = 0 To MyArray.Length - 1

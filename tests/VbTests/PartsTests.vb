@@ -91,6 +91,8 @@ Public Class PartsTests
         Dim utils As New Portfolio_Final_Quarter1.ArrayUtils()
         Assert.Equal(2, CInt(utils.SearchBinary(New Integer() {1, 3, 5, 7, 9}, 5)))
         Assert.Equal(4, CInt(utils.SearchBinary(New Integer() {1, 3, 5, 7, 9}, 9)))
+        Assert.Equal(-1, CInt(utils.SearchBinary(New Integer() {1, 3, 5, 7, 9}, 4)))
+        Assert.Equal(-1, CInt(utils.SearchLinear(New Integer() {1, 3, 5, 7, 9}, 4)))
         Assert.False(utils.IsAscending(New Integer() {1, 3, 2}))
     End Sub
 End Class
