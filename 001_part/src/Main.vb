@@ -27,8 +27,12 @@ Module Main
         Dim value As Integer = 1
         Do Until value = 0
             Write("Enter a number from 1 - 15 or (0) to exit: ")
-            ' Empty or non-numeric input makes CInt throw.
-            value = CInt(ReadLine())
+            Try
+                value = CInt(ReadLine())
+            Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+                ' Empty, non-numeric or too large input is refused below like any number outside 1 - 15.
+                value = -1
+            End Try
 
             ' Keeps both searches to values present in arey.
             If value <= 15 And value >= 1 Then

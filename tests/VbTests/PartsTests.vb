@@ -16,7 +16,7 @@ Public Class PartsTests
 
     <Fact>
     Public Sub SearchesFindNumbersAndRefuseOthers()
-        Dim output = Run(AddressOf Global.Main.Main, "5", "8", "20", "0")
+        Dim output = Run(AddressOf Global.Main.Main, "5", "8", "20", "", "abc", "0")
         Assert.Contains("    Index: 4 Item found" & vbLf & "    Using Linear Search: Item was found on index number 4" & vbLf & vbLf &
                         "Initiating Binary Search sequence..." & vbLf & "    Using Binary Search: Value is found on index number 4" & vbLf, output)
         Assert.Contains("    Index: 7 Item found" & vbLf & "    Using Linear Search: Item was found on index number 7" & vbLf & vbLf &
