@@ -8,8 +8,12 @@ Module Module1
         Dim givennumber As Integer
 
         Console.Write("Enter number to find from list: ")
-        ' CInt throws on non-numeric text and rounds fractional input.
-        givennumber = CInt(Console.ReadLine())
+        ' CInt rounds fractional input.
+        Try
+            givennumber = CInt(Console.ReadLine())
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            ' Text that is not a number leaves givennumber at 0, which the array never holds.
+        End Try
         Console.WriteLine()
         Console.WriteLine("Linear search for: " & givennumber)
         Console.WriteLine()

@@ -84,6 +84,7 @@ Public Class PartsTests
         Assert.Equal(15, random.Count())
         Assert.Equal(random.OrderBy(Function(n) n), sorted)
         Assert.Contains("Ascending? : True", output)
+        Assert.Contains("Binary search for: 0", Run(AddressOf Portfolio_Final_Quarter1.Module1.Main, "abc"))
     End Sub
 
     <Fact>
