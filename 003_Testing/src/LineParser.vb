@@ -27,9 +27,8 @@ Public Class LineParser
     End Function
 
     Public Function InsertWhiteSpace() As String
-        ' A leading minus before a digit stays attached as a sign. Chars(1) is read, so input
-        ' needs at least two non-space characters.
-        If (Chars(0) = "-") AndAlso Char.IsDigit(Chars(1)) Then
+        ' A leading minus before a digit stays attached as a sign.
+        If (Chars(0) = "-") AndAlso Chars.Length > 1 AndAlso Char.IsDigit(Chars(1)) Then
             Final = Final & "-" & Chars(1)
             x = 2
         Else
@@ -48,11 +47,11 @@ Public Class LineParser
                 Final = Final & "."
             ElseIf (Chars(ctr - 1) = ".") And Char.IsDigit(Chars(ctr)) Then
                 Final = Final & Chars(ctr)
-            ElseIf ((Chars(ctr) = "-") And (Not Char.IsDigit(Chars(ctr - 1)))) AndAlso (Char.IsDigit(Chars(ctr + 1))) AndAlso (Not Chars(ctr - 1) = ")") Then
+            ElseIf ((Chars(ctr) = "-") And (Not Char.IsDigit(Chars(ctr - 1)))) AndAlso ctr < Chars.Length - 1 AndAlso (Char.IsDigit(Chars(ctr + 1))) AndAlso (Not Chars(ctr - 1) = ")") Then
                 Final = Final & " " & "-" & Chars(ctr + 1)
                 ' Skips the digit already appended.
                 ctr += 1
-            ElseIf ((Chars(ctr) = "+") And (Not Char.IsDigit(Chars(ctr - 1)))) AndAlso (Char.IsDigit(Chars(ctr + 1))) AndAlso (Not Chars(ctr - 1) = ")") Then
+            ElseIf ((Chars(ctr) = "+") And (Not Char.IsDigit(Chars(ctr - 1)))) AndAlso ctr < Chars.Length - 1 AndAlso (Char.IsDigit(Chars(ctr + 1))) AndAlso (Not Chars(ctr - 1) = ")") Then
                 Final = Final & " " & "+" & Chars(ctr + 1)
                 ctr += 1
             ElseIf (Not (Char.IsDigit(Chars(ctr))) And Not (Char.IsDigit(Chars(ctr - 1))) And (Not Chars(ctr - 1) = "-")) Then

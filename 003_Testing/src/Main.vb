@@ -15,6 +15,7 @@ Module Main
             Console.WriteLine()
             Console.WriteLine("Enter expression or type 'exit' to terminate program")
             input = Console.ReadLine
+            If input Is Nothing Then Exit While
             Try
                 ' Exact, case-sensitive match.
                 If input <> "exit" Then
