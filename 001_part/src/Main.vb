@@ -72,7 +72,6 @@ Module Main
         Dim middle As Integer
         Dim locationOfValue As Integer
 
-        Dim sizeOfList As Integer = arey.Length
         high = arey.Length - 1
         low = 0
         middle = 0
