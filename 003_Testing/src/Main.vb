@@ -4,7 +4,7 @@ Module Main
 
         Dim Parser As New LineParser
         Dim convert As New InfixToPostfix
-        Dim POP As New PostFixEvaluator
+        Dim Evaluator As New PostFixEvaluator
         Dim okie As Boolean = True
 
         Console.WriteLine("Jane Doe & Richard Roe 's Infix-Postfix Program")
@@ -28,7 +28,7 @@ Module Main
                     Try
                         ' Splitter reads Final, and Convert prints the postfix form before the
                         ' result.
-                        Console.WriteLine(POP.Evaluate(convert.Convert(Parser.Splitter)))
+                        Console.WriteLine(Evaluator.Evaluate(convert.Convert(Parser.Splitter)))
                     Catch Ex As Exception
                         Console.WriteLine("Variables you entered are not yet initialized")
                         Console.WriteLine("You are typing an expression language i do not know of..")
@@ -36,7 +36,7 @@ Module Main
                     End Try
                     ' All three objects keep state between expressions; these run after the inner
                     ' catch too, and the outer Catch starts a new parser instead.
-                    POP.Reset()
+                    Evaluator.Reset()
                     convert.Reset()
                     Parser.Reset()
                 ElseIf input = "exit" Then
