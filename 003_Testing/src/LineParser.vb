@@ -81,7 +81,7 @@ Public Class LineParser
         Return Final
     End Function
 
-    Public Function AFxn() As Char()
+    Public Function CharsFxn() As Char()
         Return Chars
     End Function
 
