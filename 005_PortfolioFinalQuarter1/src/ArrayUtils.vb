@@ -29,7 +29,6 @@ Public Class ArrayUtils
         Console.WriteLine()
         Console.WriteLine("Initiating Binary Search sequence...")
         Dim end_index, begin_index, mid_index, missingnumberIndex As Integer
-        end_index = MyArray.Length
         end_index = MyArray.Length - 1
         begin_index = 0
         mid_index = 0
