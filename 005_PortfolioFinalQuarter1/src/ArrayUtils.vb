@@ -100,13 +100,13 @@ Public Class ArrayUtils
     ''' </summary>
     Public Function IsAscending(ByVal MyArray() As Integer) As Boolean
         Dim i As Integer
-        Dim kq As Boolean = True
+        Dim result As Boolean = True
         For i = 0 To MyArray.Length - 2
             If MyArray(i + 1) < MyArray(i) Then
-                kq = False
+                result = False
                 Exit For
             End If
         Next
-        Return kq
+        Return result
     End Function
 End Class
