@@ -6,7 +6,6 @@ namespace ConsoleApplication1 {
     internal static class Module1 {
         [STAThread]
         public static void Main() {
-            int[] a;
             int[] b = new int[7];
             b[0] = 15;
             b[1] = 8;
@@ -15,8 +14,7 @@ namespace ConsoleApplication1 {
             b[4] = 7;
             b[5] = 13;
             b[6] = 1;
-            a = b;
-            PrintArray(QuickSort(a));
+            PrintArray(QuickSort(b));
         }
 
         public static int[] QuickSort(int[] DataArray) {
