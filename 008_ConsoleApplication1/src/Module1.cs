@@ -19,19 +19,19 @@ namespace ConsoleApplication1 {
 
         public static int[] QuickSort(int[] DataArray) {
             int i;
-            System.Collections.ArrayList sortNumberList;
+            System.Collections.ArrayList smallNumberList;
             // For seven elements this is 3, the middle position.
             int pivotPoint = DataArray.Length / 2; // Dim integer variable to hold pivot point
             int[] revisionArray = null;
             System.Collections.ArrayList bigNumberList = new System.Collections.ArrayList(); // List to hold indices of numbers larger than the pivot
-            sortNumberList = new System.Collections.ArrayList(); // List to hold indices of the other numbers
+            smallNumberList = new System.Collections.ArrayList(); // List to hold indices of the other numbers
             for (i = 0; i <= DataArray.Length - 1; i++) {
                 // The pivot's own index fails the strict test, so it always lands in
-                // sortNumberList along with values equal to it.
+                // smallNumberList along with values equal to it.
                 if (DataArray[pivotPoint] < DataArray[i]) {
                     bigNumberList.Add(i);
                 } else {
-                    sortNumberList.Add(i);
+                    smallNumberList.Add(i);
                 }
             }
 
@@ -39,11 +39,11 @@ namespace ConsoleApplication1 {
                 return DataArray;
             }
             // The pivot itself goes between the two sorted lists, so each list is shorter than DataArray.
-            sortNumberList.Remove(pivotPoint);
-            int[] smallNumbers = new int[sortNumberList.Count];
+            smallNumberList.Remove(pivotPoint);
+            int[] smallNumbers = new int[smallNumberList.Count];
             int[] bigNumbers = new int[bigNumberList.Count];
             for (i = 0; i <= smallNumbers.Length - 1; i++) {
-                smallNumbers[i] = DataArray[(int)sortNumberList[i]];
+                smallNumbers[i] = DataArray[(int)smallNumberList[i]];
             }
             for (i = 0; i <= bigNumbers.Length - 1; i++) {
                 bigNumbers[i] = DataArray[(int)bigNumberList[i]];
