@@ -24,9 +24,7 @@ namespace SelectionSort
 		
 		public static void PrintArray(int[] MyArray)
 		{
-			int MyValue;
-			foreach (int item in MyArray) {
-				MyValue = item;
+			foreach (int MyValue in MyArray) {
 				Console.WriteLine(MyValue);
 			}
 			
